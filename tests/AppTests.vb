@@ -93,24 +93,27 @@ Public Class AppTests
       Assert.Empty(Application.OpenForms)
    End Sub
 
-   <Fact>
-   Public Sub CreateAppendsNewLayerToLibrary()
+   Private Function SetupLayerMakerWithRoads() As LayerCreate
       SetValue(GALTATIA.GALTATIALibraryDirName, Library)
       File.WriteAllLines(LayersFile, {"Roads"})
       Assert.True(LayerCreate.SetupLayerCreator())
-      Assert.Equal("", LayerMaker().CreateLayer("Rivers"))
+      Return LayerMaker()
+   End Function
+
+   <Fact>
+   Public Sub CreateAppendsNewLayerToLibrary()
+      Dim frm As LayerCreate = SetupLayerMakerWithRoads()
+      Assert.Equal("", frm.CreateLayer("Rivers"))
       Assert.Equal({"Roads", "Rivers"}, File.ReadAllLines(LayersFile))
-      Assert.Contains("Rivers", LayerMaker().LayerListBox.Items.Cast(Of String))
+      Assert.Contains("Rivers", frm.LayerListBox.Items.Cast(Of String))
    End Sub
 
    <Fact>
    Public Sub CreateRefusesEmptyOrRepeatedNameAndWritesNothing()
-      SetValue(GALTATIA.GALTATIALibraryDirName, Library)
-      File.WriteAllLines(LayersFile, {"Roads"})
-      Assert.True(LayerCreate.SetupLayerCreator())
-      Assert.NotEqual("", LayerMaker().CreateLayer(""))
-      Assert.NotEqual("", LayerMaker().CreateLayer("Roads"))
+      Dim frm As LayerCreate = SetupLayerMakerWithRoads()
+      Assert.NotEqual("", frm.CreateLayer(""))
+      Assert.NotEqual("", frm.CreateLayer("Roads"))
       Assert.Equal({"Roads"}, File.ReadAllLines(LayersFile))
-      Assert.Equal(1, LayerMaker().LayerListBox.Items.Count)
+      Assert.Equal(1, frm.LayerListBox.Items.Count)
    End Sub
 End Class
