@@ -73,13 +73,14 @@ Public Class AppTests
    End Sub
 
    <Fact>
-   Public Sub SetupErrorIsLoggedOnlyWhenLogSwitchIsOn()
+   Public Sub SetupErrorIsLoggedWhenLogSwitchIsOnElseShownAndStartupFormCloses()
       SetValue(GALTATIA.GALTATIALibraryDirName, Library)
-      Using New FileStream(LayersFile, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+      Using LockedLayers As New FileStream(LayersFile, FileMode.Create, FileAccess.ReadWrite, FileShare.None), MessageCloser As New Timer With {.Interval = 200, .Enabled = True}
+         AddHandler MessageCloser.Tick, Sub() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(frm) frm.Modal)?.Close()
          For Each switch As String In {Nothing, "off", "On"}
             If (switch IsNot Nothing) Then SetValue(GALTATIA.OCSLLOGFILE, switch)
             Dim frm As MiteTra.FormGALTATIA = LoadStartupForm()
-            Assert.True(frm.Visible)
+            Assert.Equal(switch = "On", frm.Visible)
             Assert.Equal(switch = "On", File.Exists(LogFile))
          Next
       End Using

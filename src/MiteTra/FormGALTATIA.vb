@@ -89,11 +89,14 @@ Namespace MiteTra
                End If
             End If
             ' Closes whether setup succeeded, failed or the config was run; an exception above
-            ' skips this and leaves the form open.
+            ' skips this: with logging off it is shown and the form closes, else the form stays open.
             Me.Close()
          Catch ex As Exception
             If (gLogFileWrite) Then
                EVTEREX.WriteLogFile(ex, "Load")
+            Else
+               MsgBox(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Critical, "")
+               Me.Close()
             End If
          End Try
       End Sub
