@@ -30,15 +30,15 @@ Namespace MiteTra
       '*********************************************************************************
       Private Function CheckLog() As Boolean
          Dim EVTEREX As New GALTATIAUtils.GALTATIA.EVTEREXUtils
-         Dim bFilwWrite As String = "OFF"
+         Dim strLogFileWrite As String = "OFF"
          Try
-            bFilwWrite = "OFF"
+            strLogFileWrite = "OFF"
             If (EVTEREX.CheckHKCURegKeyExists(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.OCSLLOGFILE)) Then
-               bFilwWrite = EVTEREX.ReadHKCUReg(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.OCSLLOGFILE, bFilwWrite)
+               strLogFileWrite = EVTEREX.ReadHKCUReg(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.OCSLLOGFILE, strLogFileWrite)
             End If
             ' Any casing of "on" turns logging on; a missing key or any other value leaves the
             ' default "OFF" and returns False.
-            If (bFilwWrite.ToLower = "on") Then
+            If (strLogFileWrite.ToLower = "on") Then
                Return True
             Else
                Return False
