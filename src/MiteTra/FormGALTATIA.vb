@@ -60,18 +60,18 @@ Namespace MiteTra
          Dim EVTEREX As New GALTATIAUtils.GALTATIA.EVTEREXUtils
 
          Dim RegDir As String = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath)
-         Dim strVar As String = ""
+         Dim strLibraryDir As String = ""
          Try
             'Check if LibraryDIR registry key is present
             If (Not (EVTEREX.CheckHKCURegKeyExists(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.GALTATIALibraryDirName))) Then
                'Create the registry key LibraryDIR in the registry if not is not already created and set
                'it to the current directory of this application
-               strVar = RegDir
+               strLibraryDir = RegDir
                ' The executable's folder is written only when the value is absent, so an existing
                ' value is never replaced, even if the program has moved.
-               EVTEREX.SortHKCURegKey(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.GALTATIALibraryDirName, strVar, Microsoft.Win32.RegistryValueKind.String)
+               EVTEREX.SortHKCURegKey(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.GALTATIALibraryDirName, strLibraryDir, Microsoft.Win32.RegistryValueKind.String)
             Else
-               strVar = EVTEREX.ReadHKCUReg(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.GALTATIALibraryDirName, strVar)
+               strLibraryDir = EVTEREX.ReadHKCUReg(GALTATIAUtils.GALTATIA.OCADCATID, GALTATIAUtils.GALTATIA.GALTATIALibraryDirName, strLibraryDir)
             End If
          Catch ex As Exception
             ' A registry failure is swallowed so the layer setup below still runs.
