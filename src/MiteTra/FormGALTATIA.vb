@@ -85,7 +85,7 @@ Namespace MiteTra
             If Not GALTATIALayerMakerFrms.LayerCreate.SetupLayerCreator() Then
                Dim retval As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Problem Setting Up LayerMaker Form" + vbCrLf + "Would you Like to run the Config?", Microsoft.VisualBasic.MsgBoxStyle.YesNo, "")
                If (retval = Microsoft.VisualBasic.MsgBoxResult.Yes) Then
-                  Dim bReturn As Boolean = GALTATIALayerMakerFrms.LayerCreate.LayerCreatorConfig()
+                  GALTATIALayerMakerFrms.LayerCreate.LayerCreatorConfig()
                End If
             End If
             ' Closes whether setup succeeded, failed or the config was run; an exception above
